@@ -607,9 +607,55 @@ Public Class FormMain
 
     Private Sub menuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFileOpen.Click
 
+        Dim fileName As String = AwFileDialog.GetOpenFileName("Open", "", "XML files (*.xml)|*.xml|All files (*.*)|*.*")
+
+        ' Repaints the area under the closed dialog before the blocking read begins.
+        Me.Update()
+
+        If fileName <> "" Then
+
+            Cursor.Current = Cursors.WaitCursor
+
+            Dim result As Boolean = Me.readData(fileName)
+
+            ' Runs even after a failed read, because readData has already cleared the graph.
+            Me.setupPageNavigation()
+
+            If Not result Then
+
+                Dim message As String = "Could not open the data.    "
+
+                MessageBox.Show(message, "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+
+            End If
+
+            Cursor.Current = Cursors.Default
+
+        End If
+
     End Sub
 
     Private Sub menuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFileSave.Click
+
+        Dim fileName As String = AwFileDialog.GetSaveFileName("Save", "", "", "XML files (*.xml)|*.xml|All files (*.*)|*.*")
+
+        Me.Update()
+
+        If fileName <> "" Then
+
+            Cursor.Current = Cursors.WaitCursor
+
+            If Not Me.writeData(fileName) Then
+
+                Dim message As String = "Error occurred during data saving.    "
+
+                MessageBox.Show(message, "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+
+            End If
+
+            Cursor.Current = Cursors.Default
+
+        End If
 
     End Sub
 
@@ -677,6 +723,22 @@ Public Class FormMain
     End Sub
 
     Private Sub buttonPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonPreview.Click
+
+        ' Previews take the graph's own build object and open modeless, so several can be open
+        ' at once.
+        If Me.radioPreview1.Checked Then
+
+            Dim formPreview01 As FormPreview01 = New FormPreview01(Me.awGraph1.GraphBuild)
+
+            formPreview01.Show()
+
+        Else
+
+            Dim formPreview02 As FormPreview02 = New FormPreview02(Me.awGraph1.GraphBuild)
+
+            formPreview02.Show()
+
+        End If
 
     End Sub
 
