@@ -12,4 +12,4 @@ dotnet build Telsano.sln -nologo -v q
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 # Windows Forms under Mono wants one thread: no parallel collections.
 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-  tests/vb/bin/Debug/net48/VbTests.dll -parallel none -noshadow
+  tests/vb/bin/Debug/net48/VbTests.dll tests/cs/bin/Debug/net48/CsTests.dll -parallel none -noshadow
