@@ -1,9 +1,6 @@
 Option Strict On
 Option Explicit On 
 
-Imports System.Collections.Generic
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Holds every setting and all data of an AwGraph, and draws the graph into its PictureBox.
 ''' Each setting starts at the value that AwGraph declares as its default, and a changed setting
@@ -540,12 +537,12 @@ Public Class AwGraphBuild
 	''' Draws the current page into a new picture of the display panel's size.
 	''' </summary>
 	Public Sub UpdateDisplayPanel()
-		Dim size As Size = _displayPanel.ClientSize
-		If size.Width <= 0 OrElse size.Height <= 0 Then Return
+		Dim panelSize As Size = _displayPanel.ClientSize
+		If panelSize.Width <= 0 OrElse panelSize.Height <= 0 Then Return
 
-		Dim picture As New Bitmap(size.Width, size.Height)
+		Dim picture As New Bitmap(panelSize.Width, panelSize.Height)
 		Using g As Graphics = Graphics.FromImage(picture)
-			DrawPage(g, New Rectangle(Point.Empty, size), _currentPageIndex)
+			DrawPage(g, New Rectangle(Point.Empty, panelSize), _currentPageIndex)
 		End Using
 
 		Dim oldPicture As Image = _displayPanel.Image
@@ -618,10 +615,10 @@ Public Class AwGraphBuild
 					If Single.IsNaN(value) Then
 						previous = Nothing
 					Else
-						Dim point As New PointF(itemX(position, plot), valueY(value, plot))
-						If previous.HasValue Then g.DrawLine(seriesPen, previous.Value, point)
-						g.FillRectangle(markerBrush, point.X - _markerSize.Width / 2.0F, point.Y - _markerSize.Height / 2.0F, _markerSize.Width, _markerSize.Height)
-						previous = point
+						Dim dataPoint As New PointF(itemX(position, plot), valueY(value, plot))
+						If previous.HasValue Then g.DrawLine(seriesPen, previous.Value, dataPoint)
+						g.FillRectangle(markerBrush, dataPoint.X - _markerSize.Width / 2.0F, dataPoint.Y - _markerSize.Height / 2.0F, _markerSize.Width, _markerSize.Height)
+						previous = dataPoint
 					End If
 				Next
 			End Using

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports Telsano.Graph
-
 ''' <summary>
 ''' Save, Open and Preview of the Visual Basic program, reached behind the edition check through
 ''' the form's own handlers and functions.

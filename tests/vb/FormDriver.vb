@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Text
-
 ''' <summary>
 ''' Drives the programs' forms as a user would: their private controls, handlers and functions are
 ''' reached by reflection, and each modal dialog that opens is answered.

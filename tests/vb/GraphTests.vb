@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports System.Reflection
-Imports Telsano.Graph
-
 ''' <summary>
 ''' The graph control as a program uses it. Its picture is 600 x 300 with the plot area at
 ''' (50, 50)-(550, 250): item k of a page lies at x = 50 + 5k, and value v at y = 150 - v.

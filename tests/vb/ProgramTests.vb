@@ -1,6 +1,3 @@
-Imports Telsano.Graph
-Imports Telsano.Setting
-
 ''' <summary>
 ''' The Visual Basic trial program's jobs, through its real FormMain and its own handlers.
 ''' </summary>

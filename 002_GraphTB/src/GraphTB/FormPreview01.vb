@@ -1,5 +1,3 @@
-Imports Telsano.Graph
-
 Namespace GraphTB
 ''' <summary>
 ''' Preview style "1 tier": a landscape sheet, as it would print, with the graph's current page

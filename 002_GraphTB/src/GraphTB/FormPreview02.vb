@@ -1,5 +1,3 @@
-Imports Telsano.Graph
-
 Namespace GraphTB
 ''' <summary>
 ''' Preview style "2 tiers": a portrait sheet with the graph's current page above the next one.

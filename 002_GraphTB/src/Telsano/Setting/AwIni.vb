@@ -1,5 +1,3 @@
-Imports System.IO
-
 Namespace Telsano.Setting
 ''' <summary>
 ''' Reads and writes settings in an ini file beside the program, named after it: [section]
