@@ -63,6 +63,18 @@ Public Class DataTests
         Next
         Assert.True(Single.IsNaN(graph.GetValue(5, 1)))
         Assert.Equal("1  /  3", Member(opened, "labelPageCount").Text)
+
+        ' A culture with a decimal comma saves and opens the same values.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            CallPrivate(form, "writeData", fileName)
+            Assert.True(CallPrivate(opened, "readData", fileName))
+            Assert.Equal(3, graph.SeriesCount)
+            Assert.Equal(Enumerable.Range(0, 75).Select(Function(n) saved.GetValue(n \ 3, n Mod 3).ToString()), Enumerable.Range(0, 75).Select(Function(n) graph.GetValue(n \ 3, n Mod 3).ToString()))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         form.Close()
         opened.Close()
     End Sub

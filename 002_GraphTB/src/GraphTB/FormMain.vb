@@ -71,12 +71,15 @@ Public Class FormMain
 
         Else
 
+            Dim fs1 As FileStream = Nothing
+            Dim xmlTextReader1 As XmlTextReader = Nothing
+
             Try
 
                 Dim xmlString As String
 
-                Dim fs1 As FileStream = New FileStream(fileName, FileMode.Open, FileAccess.Read)
-                Dim xmlTextReader1 As XmlTextReader = New XmlTextReader(fs1)
+                fs1 = New FileStream(fileName, FileMode.Open, FileAccess.Read)
+                xmlTextReader1 = New XmlTextReader(fs1)
                 ' With no resolver, external DTDs and entities in the file are not fetched.
                 xmlTextReader1.XmlResolver = Nothing
 
@@ -150,7 +153,7 @@ Public Class FormMain
 
                                             If dataVals(i) <> "" Then
 
-                                                Me.awGraph1.SetValue(dIndex, i, Single.Parse(dataVals(i)), False)
+                                                Me.awGraph1.SetValue(dIndex, i, Single.Parse(dataVals(i), System.Globalization.CultureInfo.InvariantCulture), False)
 
                                             End If
 
@@ -176,12 +179,14 @@ Public Class FormMain
 
                 Loop
 
-                xmlTextReader1.Close()
-                fs1.Close()
-
             Catch
 
                 returnValue = False
+
+            Finally
+
+                If xmlTextReader1 IsNot Nothing Then xmlTextReader1.Close()
+                If fs1 IsNot Nothing Then fs1.Close()
 
             End Try
 
@@ -208,7 +213,7 @@ Public Class FormMain
 
         If fileName <> "" Then
 
-            Dim fs1 As FileStream
+            Dim fs1 As FileStream = Nothing
             Dim xmlTextWriter1 As XmlTextWriter
 
             Try
@@ -261,7 +266,7 @@ Public Class FormMain
                         ' field.
                         If Not val.Equals(Single.NaN) Then
 
-                            itemLine &= val.ToString & ","
+                            itemLine &= val.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
                         Else
 
@@ -294,6 +299,16 @@ Public Class FormMain
                 returnValue = False
 
             Finally
+
+                ' A stream whose write failed can fail again as it closes, after it has let go
+                ' of the file; the result is False already.
+                Try
+
+                    If fs1 IsNot Nothing Then fs1.Close()
+
+                Catch
+
+                End Try
 
                 xmlTextWriter1 = Nothing
                 fs1 = Nothing
@@ -701,6 +716,7 @@ Public Class FormMain
         Dim fdAbout As FormDlgAbout = New FormDlgAbout()
 
         fdAbout.ShowDialog(Me)
+        fdAbout.Dispose()
 
     End Sub
 
