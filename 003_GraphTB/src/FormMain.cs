@@ -775,10 +775,12 @@ namespace GraphTB
 
 			if(fileName != "")
 			{
+				FileStream		fs		= null;
+				XmlTextReader	reader	= null;
 				try
 				{
-					FileStream		fs		= new FileStream(fileName, FileMode.Open, FileAccess.Read);
-					XmlTextReader	reader	= new XmlTextReader(fs);	
+					fs		= new FileStream(fileName, FileMode.Open, FileAccess.Read);
+					reader	= new XmlTextReader(fs);	
 					// Without a resolver, no external DTDs or entities are fetched while parsing.
 					reader.XmlResolver	= null;
 					while(reader.Read())
@@ -835,7 +837,7 @@ namespace GraphTB
 											if(	(i < subtokens.Length) &&
 												subtokens[i] != "")
 											{
-												awGraph1.SetValue(count, i, float.Parse(subtokens[i]),false);
+												awGraph1.SetValue(count, i, float.Parse(subtokens[i], System.Globalization.CultureInfo.InvariantCulture),false);
 											}
 										}
 										awGraph1.SetItemText(count, tokens[0], false);
@@ -852,12 +854,21 @@ namespace GraphTB
 							break;
 						}
 					}
-					reader.Close();
-					fs.Close();
 				}
 				catch
 				{
 					errFlag = false;
+				}
+				finally
+				{
+					if(reader != null)
+					{
+						reader.Close();
+					}
+					if(fs != null)
+					{
+						fs.Close();
+					}
 				}
 			}
 			else
@@ -921,7 +932,7 @@ namespace GraphTB
 							// empty field, the same form readData skips.
 							if(value.Equals(float.NaN) == false)
 							{
-								line	= line + value.ToString() + ",";
+								line	= line + value.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",";
 							}
 							else
 							{
@@ -947,6 +958,18 @@ namespace GraphTB
 				}
 				finally
 				{
+					// A stream whose write failed can fail again as it closes, after it has let
+					// go of the file; errFlag is false already.
+					try
+					{
+						if(fs != null)
+						{
+							fs.Close();
+						}
+					}
+					catch
+					{
+					}
 					writer	= null;
 					fs		= null;
 				}
@@ -1322,6 +1345,7 @@ namespace GraphTB
 		{
 			FormDlgAbout	dlgAbout	= new FormDlgAbout();
 			dlgAbout.ShowDialog(this);		
+			dlgAbout.Dispose();
 		}
 
 		/// <summary>

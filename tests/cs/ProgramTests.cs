@@ -267,6 +267,21 @@ namespace CsTests
 				}
 			}
 			Assert.Equal("1  /  3", M(opened, "labelPageCount").Text);
+
+			// A culture with a decimal comma saves and opens the same values.
+			System.Globalization.CultureInfo culture = System.Threading.Thread.CurrentThread.CurrentCulture;
+			System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("de-DE");
+			try
+			{
+				Call(form, "writeData", fileName);
+				Assert.True((bool)Call(opened, "readData", fileName));
+				Assert.Equal(3, graph.SeriesCount);
+				Assert.Equal(Enumerable.Range(0, 75).Select(n => saved.GetValue(n / 3, n % 3).ToString()), Enumerable.Range(0, 75).Select(n => graph.GetValue(n / 3, n % 3).ToString()));
+			}
+			finally
+			{
+				System.Threading.Thread.CurrentThread.CurrentCulture = culture;
+			}
 			form.Close();
 			opened.Close();
 		}
