@@ -400,7 +400,7 @@ Public Class AwGraph
        ''' <summary>
        ''' Settable from code but hidden from the property grid.
        ''' </summary>
-       <Browsable(False)> Public Property SeriesCount() As Integer
+       <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> Public Property SeriesCount() As Integer
            Get
                Return _graphBuild.SeriesCount
            End Get

@@ -483,7 +483,7 @@ Public Class AwGraph
     ''' <summary>
     ''' Hidden from the property grid like the members below. This one alone can be set.
     ''' </summary>
-    <Browsable(False)> _
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
     Public Property SeriesCount() As Integer
         Get
             Return _graphBuild.SeriesCount
