@@ -46,7 +46,7 @@ Public Class AwGraph
 	''' the value out. RefreshProperties.Repaint makes the property grid re-read all values
 	''' after this one changes.
 	''' </summary>
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the maximum that can display in the graph."), DefaultValue(CSng((100))), _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the maximum that can display in the graph."), DefaultValue(CSng(100)), _
 	RefreshProperties(RefreshProperties.Repaint)> _
 	Public Property MaxValue() As Single
 		Get
@@ -57,7 +57,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the minimum that can display in the graph."), DefaultValue(CSng((-100))), _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the minimum that can display in the graph."), DefaultValue(CSng(-100)), _
 	RefreshProperties(RefreshProperties.Repaint)> _
 	Public Property MinValue() As Single
 		Get
@@ -71,7 +71,7 @@ Public Class AwGraph
 	''' <summary>
 	''' Same Single typing as MaxValue so that 0 is recognised as the default.
 	''' </summary>
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the base value of the graph."), DefaultValue(CSng((0)))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the base value of the graph."), DefaultValue(CSng(0))> _
 	Public Property BaseValue() As Single
 		Get
 			Return _graphBuild.BaseValue
@@ -85,7 +85,7 @@ Public Class AwGraph
 	''' This property is Integer, so the default stays an Integer literal here, unlike the
 	''' Single properties above.
 	''' </summary>
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the page break interval."), DefaultValue((100))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the page break interval."), DefaultValue(100)> _
 	Public Property PageBreakInterval() As Integer
 		Get
 			Return _graphBuild.PageBreakInterval
@@ -95,7 +95,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the value scale lines."), DefaultValue(CSng((20)))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the value scale lines."), DefaultValue(CSng(20))> _
 	Public Property ValueScaleLineInterval() As Single
 		Get
 			Return _graphBuild.ValueScaleLineInterval
@@ -105,7 +105,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the value labels."), DefaultValue(CSng((20)))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the value labels."), DefaultValue(CSng(20))> _
 	Public Property ValueLabelInterval() As Single
 		Get
 			Return _graphBuild.ValueLabelInterval
@@ -115,7 +115,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the item scale lines."), DefaultValue((10))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the item scale lines."), DefaultValue(10)> _
 	Public Property ItemScaleLineInterval() As Integer
 		Get
 			Return _graphBuild.ItemScaleLineInterval
@@ -125,7 +125,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the item labels."), DefaultValue((10))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the interval of the item labels."), DefaultValue(10)> _
 	Public Property ItemLabelInterval() As Integer
 		Get
 			Return _graphBuild.ItemLabelInterval
@@ -135,7 +135,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area left margin. Unit to be used is pixel."), DefaultValue((50))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area left margin. Unit to be used is pixel."), DefaultValue(50)> _
 	Public Property PlotAreaMarginLeft() As Integer
 		Get
 			Return _graphBuild.PlotAreaMarginLeft
@@ -149,7 +149,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area right margin. Unit to be used is pixel."), DefaultValue((50))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area right margin. Unit to be used is pixel."), DefaultValue(50)> _
 	Public Property PlotAreaMarginRight() As Integer
 		Get
 			Return _graphBuild.PlotAreaMarginRight
@@ -159,7 +159,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area top margin. Unit to be used is pixel."), DefaultValue((50))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area top margin. Unit to be used is pixel."), DefaultValue(50)> _
 	Public Property PlotAreaMarginTop() As Integer
 		Get
 			Return _graphBuild.PlotAreaMarginTop
@@ -169,7 +169,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area bottom margin. Unit to be used is pixel."), DefaultValue((50))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the length of the plot area bottom margin. Unit to be used is pixel."), DefaultValue(50)> _
 	Public Property PlotAreaMarginBottom() As Integer
 		Get
 			Return _graphBuild.PlotAreaMarginBottom
@@ -179,7 +179,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the gap between the plot area of the graph and the value labels. Unit to be used is pixel."), DefaultValue((10))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the gap between the plot area of the graph and the value labels. Unit to be used is pixel."), DefaultValue(10)> _
 	Public Property ValueLabelGap() As Integer
 		Get
 			Return _graphBuild.ValueLabelGap
@@ -189,7 +189,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the gap between the plot area of the graph and the item labels. Unit to be used is pixel."), DefaultValue((10))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the gap between the plot area of the graph and the item labels. Unit to be used is pixel."), DefaultValue(10)> _
 	Public Property ItemLabelGap() As Integer
 		Get
 			Return _graphBuild.ItemLabelGap
@@ -199,7 +199,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the plot area border lines. Unit to be used is pixel."), DefaultValue((2))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the plot area border lines. Unit to be used is pixel."), DefaultValue(2)> _
 	Public Property PlotAreaBorderLineWidth() As Integer
 		Get
 			Return _graphBuild.PlotAreaBorderLineWidth
@@ -209,7 +209,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the value base line. Unit to be used is pixel."), DefaultValue((1))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the value base line. Unit to be used is pixel."), DefaultValue(1)> _
 	Public Property ValueBaseLineWidth() As Integer
 		Get
 			Return _graphBuild.ValueBaseLineWidth
@@ -219,7 +219,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the value scale lines. Unit to be used is pixel."), DefaultValue((1))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the value scale lines. Unit to be used is pixel."), DefaultValue(1)> _
 	Public Property ValueScaleLineWidth() As Integer
 		Get
 			Return _graphBuild.ValueScaleLineWidth
@@ -229,7 +229,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the item scale lines. Unit to be used is pixel."), DefaultValue((1))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the item scale lines. Unit to be used is pixel."), DefaultValue(1)> _
 	Public Property ItemScaleLineWidth() As Integer
 		Get
 			Return _graphBuild.ItemScaleLineWidth
@@ -239,7 +239,7 @@ Public Class AwGraph
 		End Set
 	End Property
 
-	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the series lines (polygonal lines). Unit to be used is pixel."), DefaultValue((1))> _
+	<CategoryAttribute("Graph"), DescriptionAttribute("Value that indicates the width of the series lines (polygonal lines). Unit to be used is pixel."), DefaultValue(1)> _
 	Public Property SeriesLineWidth() As Integer
 		Get
 			Return _graphBuild.SeriesLineWidth
