@@ -113,7 +113,7 @@ Public Class FormMain
 
                         Case "Data"
 
-                            Dim first As Boolean = False
+                            Dim firstRowRead As Boolean = False
 
                             ' The inner loop reads to the end of the document, so anything after
                             ' the Data element is only seen here as non-"d" nodes.
@@ -130,7 +130,7 @@ Public Class FormMain
                                     ' False. Rows that were already loaded stay in the graph.
                                     Dim dataVals() As String = dataItems(1).Split(","c)
 
-                                    If Not first Then
+                                    If Not firstRowRead Then
 
                                         ' Only the first row can raise SeriesCount, and it never
                                         ' lowers it. Fields beyond SeriesCount in later rows are
@@ -141,7 +141,7 @@ Public Class FormMain
 
                                         End If
 
-                                        first = True
+                                        firstRowRead = True
 
                                     End If
 
@@ -310,9 +310,6 @@ Public Class FormMain
 
                 End Try
 
-                xmlTextWriter1 = Nothing
-                fs1 = Nothing
-
             End Try
 
         Else
@@ -367,37 +364,37 @@ Public Class FormMain
             ' the walk inside the -100..100 axis set for this range.
             If Me._currentItemValue1 <= -70 Then
 
-                Me._currentItemValue1 += Me._random.Next(9, 36)
-                Me._itemPlus1 = 11
+                Me._currentItemValue1 += Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus1 = RANDOM_DEFAULT + 2
 
             ElseIf 70 <= Me._currentItemValue1 Then
 
-                Me._currentItemValue1 -= Me._random.Next(9, 36)
-                Me._itemPlus1 = 7
+                Me._currentItemValue1 -= Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus1 = RANDOM_DEFAULT - 2
 
             End If
 
             If Me._currentItemValue2 <= -70 Then
 
-                Me._currentItemValue2 += Me._random.Next(9, 36)
-                Me._itemPlus2 = 11
+                Me._currentItemValue2 += Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus2 = RANDOM_DEFAULT + 2
 
             ElseIf 70 <= Me._currentItemValue2 Then
 
-                Me._currentItemValue2 -= Me._random.Next(9, 36)
-                Me._itemPlus2 = 7
+                Me._currentItemValue2 -= Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus2 = RANDOM_DEFAULT - 2
 
             End If
 
             If Me._currentItemValue3 <= -70 Then
 
-                Me._currentItemValue3 += Me._random.Next(9, 36)
-                Me._itemPlus3 = 11
+                Me._currentItemValue3 += Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus3 = RANDOM_DEFAULT + 2
 
             ElseIf 70 <= Me._currentItemValue3 Then
 
-                Me._currentItemValue3 -= Me._random.Next(9, 36)
-                Me._itemPlus3 = 7
+                Me._currentItemValue3 -= Me._random.Next(RANDOM_DEFAULT, RANDOM_DEFAULT + 27)
+                Me._itemPlus3 = RANDOM_DEFAULT - 2
 
             End If
 
@@ -605,8 +602,6 @@ Public Class FormMain
         awIni1.WriteValue(Me.Name, "radioCrossBorderFalse", Me.radioCrossBorderFalse.Checked.ToString())
 
         awIni1.WriteValue(Me.Name, "radioColor1", Me.radioColor1.Checked.ToString())
-        awIni1.WriteValue(Me.Name, "radioColor2", Me.radioColor2.Checked.ToString())
-
         awIni1.WriteValue(Me.Name, "radioColor2", Me.radioColor2.Checked.ToString())
 
         awIni1.WriteValue(Me.Name, "radioValueRange1", Me.radioValueRange1.Checked.ToString())
@@ -951,7 +946,7 @@ Public Class FormMain
         End If
 
         ' The three SeriesColor indexes below need at least three series.
-        If (Me.awGraph1.SeriesCount < 3) Then
+        If Me.awGraph1.SeriesCount < 3 Then
 
             Me.awGraph1.SeriesCount = 3
 
@@ -988,7 +983,7 @@ Public Class FormMain
 
         Else
 
-            ' Black Backgrounnd - Magenta, Cyan, Lime
+            ' Black Background - Magenta, Cyan, Lime
 
             ' 系列の色
             Me.awGraph1.SeriesColor(0) = Color.Magenta
