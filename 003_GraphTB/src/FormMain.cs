@@ -733,12 +733,12 @@ namespace GraphTB
 		/// Per-series exclusive upper bounds for Random.Next. The bounce logic in
 		/// createAutoDataValue1 rewrites them to steer each series.
 		/// </summary>
-		int		_itemPlus1		= 11;
-		int		_itemPlus2		= 9;
-		int		_itemPlus3		= 7;
-		int		_itemMinus1		= -9;
-		int		_itemMinus2		= -9;
-		int		_itemMinus3		= -9;
+		int		_itemPlus1		= RANDOM_DEFAULT + 2;
+		int		_itemPlus2		= RANDOM_DEFAULT;
+		int		_itemPlus3		= RANDOM_DEFAULT - 2;
+		int		_itemMinus1		= -RANDOM_DEFAULT;
+		int		_itemMinus2		= -RANDOM_DEFAULT;
+		int		_itemMinus3		= -RANDOM_DEFAULT;
 
 		/// <summary>
 		/// Base for the bounce: the push-back amount is drawn from this value up to this value plus
@@ -763,9 +763,9 @@ namespace GraphTB
 		/// <param name="fileName">ファイル名</param>
 		private bool readData(string fileName)
 		{
-			// true means success. Any mismatch or exception turns it false.
-			bool	errFlag	= true;
-			string	version;
+			// Any mismatch or exception turns it false.
+			bool	succeeded	= true;
+			string	elementText;
 
 			int		count	= 0;
 		
@@ -788,20 +788,20 @@ namespace GraphTB
 						switch(reader.Name)
 						{
 							case "AppName":
-								version	= reader.ReadString();
+								elementText	= reader.ReadString();
 								// A file written by another product stops the read. Rows already
 								// parsed stay in the graph.
-								if(version != Application.ProductName)
+								if(elementText != Application.ProductName)
 								{
-									errFlag	= false;
+									succeeded	= false;
 								}
 								break;
 
 							case "DataVersion":
-								version	= reader.ReadString();
-								if(version != AppValue.DataVersion)
+								elementText	= reader.ReadString();
+								if(elementText != AppValue.DataVersion)
 								{
-									errFlag	= false;
+									succeeded	= false;
 								}
 								break;
 
@@ -849,7 +849,7 @@ namespace GraphTB
 							default:
 								break;
 						}
-						if(errFlag == false)
+						if(succeeded == false)
 						{
 							break;
 						}
@@ -857,7 +857,7 @@ namespace GraphTB
 				}
 				catch
 				{
-					errFlag = false;
+					succeeded = false;
 				}
 				finally
 				{
@@ -873,7 +873,7 @@ namespace GraphTB
 			}
 			else
 			{
-				errFlag	= false;
+				succeeded	= false;
 			}
 
 			awGraph1.UpdateDisplayPanel();
@@ -881,7 +881,7 @@ namespace GraphTB
 			// row that was read.
 			_entryItemIndex		= count;
 	
-			return	errFlag;
+			return	succeeded;
 		}
 
 		/// <summary>
@@ -890,7 +890,7 @@ namespace GraphTB
 		/// <param name="fileName">ファイル名</param>
 		private bool writeData(string fileName)
 		{
-			bool		errFlag	= true;
+			bool		succeeded	= true;
 			FileStream	fs		= null;
 			XmlTextWriter	writer	= null;
 		
@@ -954,12 +954,12 @@ namespace GraphTB
 				}
 				catch
 				{
-					errFlag	= false;
+					succeeded	= false;
 				}
 				finally
 				{
 					// A stream whose write failed can fail again as it closes, after it has let
-					// go of the file; errFlag is false already.
+					// go of the file; succeeded is false already.
 					try
 					{
 						if(fs != null)
@@ -970,16 +970,14 @@ namespace GraphTB
 					catch
 					{
 					}
-					writer	= null;
-					fs		= null;
 				}
 			}
 			else
 			{
-				errFlag = false;
+				succeeded = false;
 			}
 			
-			return errFlag;
+			return succeeded;
 		}
 
 		/// <summary>
@@ -1242,7 +1240,6 @@ namespace GraphTB
 			ini.WriteValue(this.Name, "radioCrossBorderFalse", radioCrossBorderFalse.Checked.ToString());
 			ini.WriteValue(this.Name, "radioColor1", radioColor1.Checked.ToString());
 			ini.WriteValue(this.Name, "radioColor2", radioColor2.Checked.ToString());
-			ini.WriteValue(this.Name, "radioColor2", radioColor2.Checked.ToString());
 			ini.WriteValue(this.Name, "radioValueRange1", radioValueRange1.Checked.ToString());
 			ini.WriteValue(this.Name, "radioValueRange2", radioValueRange2.Checked.ToString());
 			ini.WriteValue(this.Name, "radioItemRange1", radioItemRange1.Checked.ToString());
@@ -1264,10 +1261,10 @@ namespace GraphTB
 			if(fileName != "")
 			{
 				Cursor.Current	= Cursors.WaitCursor;
-				bool	errFlag	= readData(fileName);
+				bool	succeeded	= readData(fileName);
 				// Runs even after a failed load, because readData has already cleared the graph.
 				setupPageNavigation();
-				if(errFlag == false)
+				if(succeeded == false)
 				{
 					string	message	= "Could not open the data.    ";
 					MessageBox.Show(message, "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Information);
@@ -1286,8 +1283,8 @@ namespace GraphTB
 			if(fileName != "")
 			{
 				Cursor.Current	= Cursors.WaitCursor;
-				bool	errFlag	= writeData(fileName);
-				if(errFlag == false)
+				bool	succeeded	= writeData(fileName);
+				if(succeeded == false)
 				{
 					string	message	= "Error occurred during data saving.    ";
 					MessageBox.Show(message, "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Information);
