@@ -12,7 +12,7 @@ namespace CsTests
 	using Xunit;
 
 	/// <summary>
-	/// The C# trial program's jobs, through its own FormMain and handlers.
+	/// What the C# trial program does, through its own FormMain and handlers.
 	/// </summary>
 	public class ProgramTests
 	{
@@ -23,7 +23,7 @@ namespace CsTests
 		/// </summary>
 		static readonly string ProductName = MainForm.Assembly.GetCustomAttribute<AssemblyProductAttribute>().Product;
 
-		static dynamic M(object target, string name)
+		static dynamic Member(object target, string name)
 		{
 			return FormDriver.Member(target, name);
 		}
@@ -39,12 +39,12 @@ namespace CsTests
 			File.Delete(FormDriver.IniFile);
 			Form form = (Form)Activator.CreateInstance(MainForm);
 			Assert.Contains("Do you begin automatic input?", FormDriver.Answering(DialogResult.Yes, () => form.Show()));
-			Assert.True(M(form, "timer1").Enabled);
-			Assert.True(M(form, "radioDataAutoStart").Checked);
+			Assert.True(Member(form, "timer1").Enabled);
+			Assert.True(Member(form, "radioDataAutoStart").Checked);
 			form.Close();
 
 			form = FormDriver.Start(MainForm, DialogResult.No);
-			Assert.False(M(form, "timer1").Enabled);
+			Assert.False(Member(form, "timer1").Enabled);
 			form.Close();
 		}
 
@@ -52,27 +52,27 @@ namespace CsTests
 		public void AutomaticInputAddsAnItemEachTick()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
-			M(form, "numericDataAutoInterval").Value = 100;
-			M(form, "radioDataAutoStart").Checked = true;
-			Assert.Equal(100, M(form, "timer1").Interval);
+			AwGraph graph = Member(form, "awGraph1");
+			Member(form, "numericDataAutoInterval").Value = 100;
+			Member(form, "radioDataAutoStart").Checked = true;
+			Assert.Equal(100, Member(form, "timer1").Interval);
 			DateTime deadline = DateTime.Now.AddSeconds(10);
 			while (graph.LastItemIndex < 1 && DateTime.Now < deadline)
 			{
 				Application.DoEvents();
 			}
-			M(form, "radioDataAutoStop").Checked = true;
-			Assert.False(M(form, "timer1").Enabled);
+			Member(form, "radioDataAutoStop").Checked = true;
+			Assert.False(Member(form, "timer1").Enabled);
 			Assert.Matches(@"^\d\d:\d\d:\d\d$", graph.GetItemText(1));
 
-			M(form, "radioItemRange2").Checked = true;
+			Member(form, "radioItemRange2").Checked = true;
 			for (int tick = 0; tick < 10; tick++)
 			{
 				FormDriver.Handle(form, "timer1_Tick");
 			}
-			Assert.Equal("2  /  2", M(form, "labelPageCount").Text);
+			Assert.Equal("2  /  2", Member(form, "labelPageCount").Text);
 
-			M(form, "radioValueRange2").Checked = true;
+			Member(form, "radioValueRange2").Checked = true;
 			FormDriver.Handle(form, "timer1_Tick");
 			for (int series = 0; series < 3; series++)
 			{
@@ -85,24 +85,24 @@ namespace CsTests
 		public void ManualInputWritesOrClearsTheItem()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
-			M(form, "radioDataManual").Checked = true;
-			Assert.True(M(form, "group3").Enabled);
+			AwGraph graph = Member(form, "awGraph1");
+			Member(form, "radioDataManual").Checked = true;
+			Assert.True(Member(form, "group3").Enabled);
 
 			graph.SetValue(150, 1, 7, false);
 			graph.SetValue(150, 2, 7, false);
-			M(form, "numericSetIndex").Value = 150;
-			M(form, "textSeries1").Text = "12.5";
-			M(form, "textSeries2").Text = "abc";
-			M(form, "checkSeries3").Checked = false;
-			M(form, "textItemText").Text = "noon";
+			Member(form, "numericSetIndex").Value = 150;
+			Member(form, "textSeries1").Text = "12.5";
+			Member(form, "textSeries2").Text = "abc";
+			Member(form, "checkSeries3").Checked = false;
+			Member(form, "textItemText").Text = "noon";
 			FormDriver.Handle(form, "buttonSet_Click");
 
 			Assert.Equal(12.5f, graph.GetValue(150, 0));
 			Assert.True(float.IsNaN(graph.GetValue(150, 1)));
 			Assert.True(float.IsNaN(graph.GetValue(150, 2)));
 			Assert.Equal("noon", graph.GetItemText(150));
-			Assert.Equal("2  /  2", M(form, "labelPageCount").Text);
+			Assert.Equal("2  /  2", Member(form, "labelPageCount").Text);
 			form.Close();
 		}
 
@@ -110,14 +110,14 @@ namespace CsTests
 		public void ResetEmptiesTheGraphAndRestartsTheWalks()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
+			AwGraph graph = Member(form, "awGraph1");
 			for (int tick = 0; tick < 30; tick++)
 			{
 				FormDriver.Handle(form, "timer1_Tick");
 			}
 			FormDriver.Handle(form, "buttonReset_Click");
 			Assert.Equal(-1, graph.LastItemIndex);
-			Assert.Equal("1  /  1", M(form, "labelPageCount").Text);
+			Assert.Equal("1  /  1", Member(form, "labelPageCount").Text);
 
 			FormDriver.Handle(form, "timer1_Tick");
 			Assert.Equal(0, graph.LastItemIndex);
@@ -130,25 +130,25 @@ namespace CsTests
 		public void PageButtonsMoveWithinThePages()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
-			CheckBox keepLast = M(form, "checkKeepLast");
-			M(form, "radioItemRange2").Checked = true;
+			AwGraph graph = Member(form, "awGraph1");
+			CheckBox keepLast = Member(form, "checkKeepLast");
+			Member(form, "radioItemRange2").Checked = true;
 			graph.SetValue(24, 0, 1, false);
 
 			FormDriver.Handle(form, "buttonMoveLast_Click");
-			Assert.Equal("3  /  3", M(form, "labelPageCount").Text);
+			Assert.Equal("3  /  3", Member(form, "labelPageCount").Text);
 			Assert.True(keepLast.Checked);
 			FormDriver.Handle(form, "buttonMoveNext_Click");
-			Assert.Equal("3  /  3", M(form, "labelPageCount").Text);
+			Assert.Equal("3  /  3", Member(form, "labelPageCount").Text);
 			Assert.False(keepLast.Checked);
 
 			keepLast.Checked = true;
 			FormDriver.Handle(form, "buttonMovePrevious_Click");
-			Assert.Equal("2  /  3", M(form, "labelPageCount").Text);
+			Assert.Equal("2  /  3", Member(form, "labelPageCount").Text);
 			Assert.False(keepLast.Checked);
 			FormDriver.Handle(form, "buttonMoveFirst_Click");
 			FormDriver.Handle(form, "buttonMovePrevious_Click");
-			Assert.Equal("1  /  3", M(form, "labelPageCount").Text);
+			Assert.Equal("1  /  3", Member(form, "labelPageCount").Text);
 			form.Close();
 		}
 
@@ -156,25 +156,25 @@ namespace CsTests
 		public void OptionsRedrawTheGraph()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
+			AwGraph graph = Member(form, "awGraph1");
 			Image before = graph.DisplayPanel.Image;
-			M(form, "radioCrossBorderFalse").Checked = true;
+			Member(form, "radioCrossBorderFalse").Checked = true;
 			Assert.False(graph.CrossBorder);
 			Assert.NotSame(before, graph.DisplayPanel.Image);
 
-			M(form, "radioColor2").Checked = true;
-			Assert.Equal(Color.Magenta, M(form, "labelSeries1").BackColor);
+			Member(form, "radioColor2").Checked = true;
+			Assert.Equal(Color.Magenta, Member(form, "labelSeries1").BackColor);
 			Assert.True(FormDriver.CountColor(graph.DisplayPanel.Image, Color.Blue) > 50000);
 
-			M(form, "radioValueRange2").Checked = true;
+			Member(form, "radioValueRange2").Checked = true;
 			Assert.Equal(1f, graph.MaxValue);
 			Assert.Equal(0.2f, graph.ValueScaleLineInterval);
 
-			M(form, "radioItemRange2").Checked = true;
+			Member(form, "radioItemRange2").Checked = true;
 			graph.SetValue(24, 0, 1, false);
 			FormDriver.Handle(form, "buttonMoveLast_Click");
-			M(form, "radioItemRange1").Checked = true;
-			Assert.Equal("1  /  1", M(form, "labelPageCount").Text);
+			Member(form, "radioItemRange1").Checked = true;
+			Assert.Equal("1  /  1", Member(form, "labelPageCount").Text);
 			form.Close();
 		}
 
@@ -185,18 +185,18 @@ namespace CsTests
 			Form form = FormDriver.Start(MainForm);
 			foreach (string choice in choices)
 			{
-				M(form, choice).Checked = true;
+				Member(form, choice).Checked = true;
 			}
-			M(form, "numericDataAutoInterval").Value = 500;
+			Member(form, "numericDataAutoInterval").Value = 500;
 			form.Close();
 
 			form = FormDriver.Restart(MainForm);
 			foreach (string choice in choices)
 			{
-				Assert.True(M(form, choice).Checked, choice);
+				Assert.True(Member(form, choice).Checked, choice);
 			}
-			Assert.Equal(500m, M(form, "numericDataAutoInterval").Value);
-			Assert.Equal(10, M(form, "awGraph1").PageBreakInterval);
+			Assert.Equal(500m, Member(form, "numericDataAutoInterval").Value);
+			Assert.Equal(10, Member(form, "awGraph1").PageBreakInterval);
 			form.Close();
 		}
 
@@ -219,7 +219,7 @@ namespace CsTests
 			Form form = FormDriver.Start(MainForm);
 			foreach (string control in new[] { "menuFileOpen", "menuFileSave", "buttonPreview", "group8" })
 			{
-				Assert.False(M(form, control).Enabled, control);
+				Assert.False(Member(form, control).Enabled, control);
 			}
 			form.Close();
 		}
@@ -230,12 +230,12 @@ namespace CsTests
 		static Form FormWithData()
 		{
 			Form form = FormDriver.Start(MainForm);
-			M(form, "radioItemRange2").Checked = true;
+			Member(form, "radioItemRange2").Checked = true;
 			for (int tick = 0; tick < 25; tick++)
 			{
 				FormDriver.Handle(form, "timer1_Tick");
 			}
-			M(form, "awGraph1").ClearValue(5, 1, false);
+			Member(form, "awGraph1").ClearValue(5, 1, false);
 			return form;
 		}
 
@@ -243,7 +243,7 @@ namespace CsTests
 		public void SaveAndOpenKeepValuesGapsAndTexts()
 		{
 			Form form = FormWithData();
-			AwGraph saved = M(form, "awGraph1");
+			AwGraph saved = Member(form, "awGraph1");
 			string fileName = Path.GetTempFileName();
 			Assert.True((bool)Call(form, "writeData", fileName));
 			XElement data = XDocument.Load(fileName).Root;
@@ -254,10 +254,10 @@ namespace CsTests
 			Assert.False((bool)Call(form, "writeData", Path.Combine(fileName, "no-folder", "data.xml")));
 
 			Form opened = FormDriver.Start(MainForm);
-			M(opened, "radioItemRange2").Checked = true;
+			Member(opened, "radioItemRange2").Checked = true;
 			Assert.True((bool)Call(opened, "readData", fileName));
 			Call(opened, "setupPageNavigation");
-			AwGraph graph = M(opened, "awGraph1");
+			AwGraph graph = Member(opened, "awGraph1");
 			for (int item = 0; item < 25; item++)
 			{
 				Assert.Equal(saved.GetItemText(item), graph.GetItemText(item));
@@ -266,7 +266,7 @@ namespace CsTests
 					Assert.Equal(saved.GetValue(item, series).ToString(), graph.GetValue(item, series).ToString());
 				}
 			}
-			Assert.Equal("1  /  3", M(opened, "labelPageCount").Text);
+			Assert.Equal("1  /  3", Member(opened, "labelPageCount").Text);
 
 			// A culture with a decimal comma saves and opens the same values.
 			System.Globalization.CultureInfo culture = System.Threading.Thread.CurrentThread.CurrentCulture;
@@ -290,7 +290,7 @@ namespace CsTests
 		public void OpenRefusesOtherFiles()
 		{
 			Form form = FormDriver.Start(MainForm);
-			AwGraph graph = M(form, "awGraph1");
+			AwGraph graph = Member(form, "awGraph1");
 			Assert.True((bool)Call(form, "readData", DataFile(ProductName, "1.40", "t\t1,,3")));
 			Assert.True(float.IsNaN(graph.GetValue(0, 1)));
 			Assert.Equal(3f, graph.GetValue(0, 2));
@@ -322,7 +322,7 @@ namespace CsTests
 			FormDriver.Handle(form, "buttonPreview_Click");
 			Assert.Equal(new Size(1100, 850), OpenPreview("FormPreview01").Size);
 
-			M(form, "radioPreview2").Checked = true;
+			Member(form, "radioPreview2").Checked = true;
 			FormDriver.Handle(form, "buttonPreview_Click");
 			Image sheet = OpenPreview("FormPreview02");
 			Assert.True(FormDriver.CountColor(sheet, Color.Red, new Rectangle(0, 550, 850, 550)) > 100);

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Visual Basic trial program's jobs, through its real FormMain and its own handlers.
+''' What the Visual Basic trial program does, through its real FormMain and its own handlers.
 ''' </summary>
 Public Class ProgramTests
 
